@@ -195,6 +195,7 @@ Public Class frmCarelessMessenger
             strMsg &= "詳細情報を登録してください"
             If MsgBox(strMsg, MsgBoxStyle.Question Or MsgBoxStyle.YesNo, m_strTitle) = MsgBoxResult.Yes Then
                 Dim objMailInfo As New frmMailInfo(strMailAddress)
+                objMailInfo.ShowDialog(Me)
             Else
                 strMsg = "送信元メールアドレスの登録を中止します。"
                 MsgBox(strMsg, MsgBoxStyle.Exclamation, m_strTitle)

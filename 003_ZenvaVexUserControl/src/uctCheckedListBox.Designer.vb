@@ -21,7 +21,7 @@ Partial Class uctCheckedListBox
     Private Sub InitializeComponent()
         Me.chkListView = New System.Windows.Forms.ListBox
         Me.chkListEntry = New System.Windows.Forms.ListBox
-        Me.cmdCancel = New ZenvaVex.cctButton
+        Me.cmdCancel = New ZenvaVex.UserControl.cctButton
         Me.SuspendLayout()
         '
         'chkListView
@@ -70,6 +70,6 @@ Partial Class uctCheckedListBox
     End Sub
     Friend WithEvents chkListView As System.Windows.Forms.ListBox
     Friend WithEvents chkListEntry As System.Windows.Forms.ListBox
-    Friend WithEvents cmdCancel As ZenvaVex.cctButton
+    Friend WithEvents cmdCancel As ZenvaVex.UserControl.cctButton
 
 End Class

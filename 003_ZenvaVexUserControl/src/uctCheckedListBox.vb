@@ -325,6 +325,7 @@ Public Class uctCheckedListBox
     Public WriteOnly Property WaveFile() As String
         Set(ByVal Value As String)
             m_strWaveFileName = Value.Trim
+            cmdCancel.WaveFileName = m_strWaveFileName
         End Set
     End Property
 

@@ -175,6 +175,7 @@ Public Class uctListBox
     Public WriteOnly Property WaveFile() As String
         Set(ByVal Value As String)
             m_strWaveFileName = Value.Trim
+            cmdCancel.WaveFileName = m_strWaveFileName
         End Set
     End Property
     'キャンセルボタンクリック色
