@@ -73,7 +73,8 @@ Public Class MailTests
     <Fact>
     Public Sub P5_MailModeSendsTheMessageToTheReceiverAndCloses()
         Dim strAlarm As String = ArmMail()
-        Assert.True(WaitFor(Function() m_frm.IsDisposed, 10))
+        Assert.Empty(Answer(Sub() WaitFor(Function() m_frm.IsDisposed, 10)))
+        Assert.True(m_frm.IsDisposed)
         AssertMailed(strAlarm)
     End Sub
 
@@ -101,7 +102,16 @@ Public Class MailTests
         m_objRegistry.gfnc_blnSetRegistry(Title, "Message", "True")
         m_objRegistry.gfnc_blnSetRegistry(Title, "WaitSecond", "1")
         Dim strAlarm As String = ArmMail()
-        Dim lstBoxes As List(Of String) = Answer(Sub() WaitFor(Function() m_frm.IsDisposed, 10), New Action(Of Form)(Sub(frm) Return))
+        ' Should the popup not time out by itself, OK closes it after 5 seconds and nothing is mailed.
+        Dim lstBoxes As List(Of String) = Answer(Sub() WaitFor(Function() m_frm.IsDisposed, 10), New Action(Of Form)(
+            Sub(frm)
+                Dim tmrLate As New Timer With {.Interval = 5000}
+                AddHandler tmrLate.Tick, Sub()
+                                             tmrLate.Stop()
+                                             If frm.Visible Then frm.DialogResult = DialogResult.OK
+                                         End Sub
+                tmrLate.Start()
+            End Sub))
         Assert.Single(lstBoxes)
         Assert.True(m_frm.IsDisposed)
         AssertMailed(strAlarm)
