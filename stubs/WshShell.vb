@@ -20,6 +20,7 @@ Public Class WshShell
             frmPopup.Controls.AddRange(New Control() {lblText, cmdOK})
             frmPopup.AcceptButton = cmdOK
             frmPopup.AutoSize = True
+            frmPopup.AutoSizeMode = AutoSizeMode.GrowAndShrink
             frmPopup.FormBorderStyle = FormBorderStyle.FixedDialog
             frmPopup.StartPosition = FormStartPosition.CenterScreen
             AddHandler tmrWait.Tick, Sub() frmPopup.Close()

@@ -214,10 +214,11 @@ Public Class LibraryTests
             Assert.Equal({"チェックドリストボックス|この指定は不正です。" & vbCrLf & "正しいプログラム名を指定して下さい" & vbCrLf & "設定を取り消します。",
                           "チェックドリストボックス|この指定は不正です。" & vbCrLf & "２行以上の値を指定して下さい" & vbCrLf & "設定を取り消します。"}, lstBoxes)
             objList.EntryLine = 3
-            Dim lstView As ListBox = DirectCast(ctl.Controls(ctl.Controls.Count - 1), ListBox)
+            Dim strPrefix As String = If(TypeOf ctl Is uctListBox, "", "chk")
+            Dim lstView As ListBox = Find(Of ListBox)(ctl, strPrefix & "ListView")
             lstView.SelectedIndex = 10
             Raise(lstView, "DoubleClick", EventArgs.Empty)
-            Assert.Equal(3, DirectCast(ctl.Controls(ctl.Controls.Count - 2), ListBox).Items.Count)
+            Assert.Equal(3, Find(Of ListBox)(ctl, strPrefix & "ListEntry").Items.Count)
         Next
     End Sub
 

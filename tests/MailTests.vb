@@ -27,11 +27,11 @@ Public Class MailTests
         Application.DoEvents()
     End Sub
 
-    Private Function FillMailInfo(ByVal strButton As String) As Action(Of Form)
+    Private Function FillMailInfo(ByVal strButton As String, ByVal strAccount As String) As Action(Of Form)
         Return Sub(frm)
                    Find(Of TextBox)(frm, "txtSmtpServer").Text = "127.0.0.1"
                    Find(Of TextBox)(frm, "txtSmtpPort").Text = CStr(m_objServer.Port)
-                   Find(Of TextBox)(frm, "txtAccount").Text = "me"
+                   Find(Of TextBox)(frm, "txtAccount").Text = strAccount
                    Find(Of TextBox)(frm, "txtPassword").Text = "secret"
                    Find(Of Button)(frm, strButton).PerformClick()
                End Sub
@@ -49,12 +49,7 @@ Public Class MailTests
     ''' </summary>
     Private Function ArmMail() As String
         Open()
-        RegisterSender("me@example.com", DialogResult.Yes, New Action(Of Form)(
-                       Sub(frm)
-                           Find(Of TextBox)(frm, "txtSmtpServer").Text = "127.0.0.1"
-                           Find(Of TextBox)(frm, "txtSmtpPort").Text = CStr(m_objServer.Port)
-                           Find(Of Button)(frm, "cmdOK").PerformClick()
-                       End Sub))
+        RegisterSender("me@example.com", DialogResult.Yes, FillMailInfo("cmdOK", ""))
         Answer(Sub() Menu(m_frm, "送信先メールアドレスRToolStripMenuItem").PerformClick(), "you@example.com")
         Find(Of TextBox)(m_frm, "TextBox1").Text = "会議の時間です"
         Find(Of Button)(m_frm, "Button1").PerformClick()
@@ -121,7 +116,7 @@ Public Class MailTests
     Public Sub P11_SenderAndItsDetailsAreRegistered()
         Open()
         Dim strSubKey As String = Title & "\me@example.com"
-        RegisterSender("me@example.com", DialogResult.Yes, FillMailInfo("cmdOK"))
+        RegisterSender("me@example.com", DialogResult.Yes, FillMailInfo("cmdOK", "me"))
         Assert.Equal("me@example.com", m_objRegistry.gfnc_strRegistry(Title, "SendMailAddress"))
         Assert.Equal("127.0.0.1", m_objRegistry.gfnc_strRegistry(strSubKey, "SmtpServer"))
         Assert.Equal(m_objServer.Port, m_objRegistry.gfnc_intRegistry(strSubKey, "SmtpPort"))
@@ -134,7 +129,7 @@ Public Class MailTests
         Open()
         Dim lstBoxes As List(Of String) = RegisterSender("other@example.com", DialogResult.No, DialogResult.OK)
         Assert.Equal("うっかり八兵衛|送信元メールアドレスの登録を中止します。", lstBoxes(2))
-        RegisterSender("third@example.com", DialogResult.Yes, FillMailInfo("cmdCancel"))
+        RegisterSender("third@example.com", DialogResult.Yes, FillMailInfo("cmdCancel", "me"))
         Assert.Null(m_objRegistry.gfnc_strRegistryKeys(Title).FirstOrDefault())
 
         Assert.Single(RegisterSender("example.com"))

@@ -38,6 +38,19 @@ Public Class ProgramTests
         Return Find(Of RadioButton)(m_frm, "RadioButton" & intNumber)
     End Function
 
+    ''' <summary>
+    ''' The seconds that メッセージ表示秒数's input box offers, confirmed unchanged.
+    ''' </summary>
+    Private Function SecondsShown() As String
+        Dim strShown As String = Nothing
+        Answer(Sub() Menu(m_frm, "メッセージ表示秒数SToolStripMenuItem1").PerformClick(),
+               New Action(Of Form)(Sub(frm)
+                                       strShown = frm.Controls.OfType(Of TextBox).First().Text
+                                       frm.DialogResult = DialogResult.OK
+                                   End Sub))
+        Return strShown
+    End Function
+
     Private Function Arm(ByVal strMessage As String) As List(Of String)
         Find(Of TextBox)(m_frm, "TextBox1").Text = strMessage
         Return Answer(Sub() Find(Of Button)(m_frm, "Button1").PerformClick(), DialogResult.OK)
@@ -63,13 +76,7 @@ Public Class ProgramTests
         Assert.Equal("テスト", m_frm.Text)
         Assert.True(Radio(1).Checked)
         Assert.True(Radio(3).Checked)
-        Dim strShown As String = Nothing
-        Answer(Sub() Menu(m_frm, "メッセージ表示秒数SToolStripMenuItem1").PerformClick(),
-               New Action(Of Form)(Sub(frm)
-                                       strShown = frm.Controls.OfType(Of TextBox).First().Text
-                                       frm.DialogResult = DialogResult.OK
-                                   End Sub))
-        Assert.Equal("60", strShown)
+        Assert.Equal("60", SecondsShown())
     End Sub
 
     <Fact>
@@ -181,13 +188,7 @@ Public Class ProgramTests
 
         Dim lstBoxes As List(Of String) = Answer(Sub() itmSeconds.PerformClick(), "abc", DialogResult.OK)
         Assert.Equal("うっかり八兵衛|登録された秒数が不正です。" & vbCrLf & "デフォルト値（60秒）をセットします。", lstBoxes(1))
-        Dim strShown As String = Nothing
-        Answer(Sub() itmSeconds.PerformClick(),
-               New Action(Of Form)(Sub(frm)
-                                       strShown = frm.Controls.OfType(Of TextBox).First().Text
-                                       frm.DialogResult = DialogResult.OK
-                                   End Sub))
-        Assert.Equal("60", strShown)
+        Assert.Equal("60", SecondsShown())
     End Sub
 
     <Fact>
