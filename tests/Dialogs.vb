@@ -17,6 +17,16 @@ Friend Module Dialogs
         End Get
     End Property
 
+    ''' <summary>
+    ''' A new main window, shown as the program shows it.
+    ''' </summary>
+    Public Function OpenMessenger() As ZenvaVex.frmCarelessMessenger
+        Dim frm As New ZenvaVex.frmCarelessMessenger
+        frm.Show()
+        Application.DoEvents()
+        Return frm
+    End Function
+
     Public Function Find(Of T As Control)(ByVal frm As Control, ByVal strName As String) As T
         Return DirectCast(frm.Controls.Find(strName, True)(0), T)
     End Function

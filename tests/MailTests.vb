@@ -21,12 +21,6 @@ Public Class MailTests
         Registry.CurrentUser.DeleteSubKeyTree(Title, False)
     End Sub
 
-    Private Sub Open()
-        m_frm = New frmCarelessMessenger
-        m_frm.Show()
-        Application.DoEvents()
-    End Sub
-
     Private Function FillMailInfo(ByVal strButton As String, ByVal strAccount As String) As Action(Of Form)
         Return Sub(frm)
                    Find(Of TextBox)(frm, "txtSmtpServer").Text = "127.0.0.1"
@@ -48,7 +42,7 @@ Public Class MailTests
     ''' Returns the alarm time that the title shows.
     ''' </summary>
     Private Function ArmMail() As String
-        Open()
+        m_frm = OpenMessenger()
         RegisterSender("me@example.com", DialogResult.Yes, FillMailInfo("cmdOK", ""))
         Answer(Sub() Menu(m_frm, "送信先メールアドレスRToolStripMenuItem").PerformClick(), "you@example.com")
         Find(Of TextBox)(m_frm, "TextBox1").Text = "会議の時間です"
@@ -114,7 +108,7 @@ Public Class MailTests
 
     <Fact>
     Public Sub P11_SenderAndItsDetailsAreRegistered()
-        Open()
+        m_frm = OpenMessenger()
         Dim strSubKey As String = Title & "\me@example.com"
         RegisterSender("me@example.com", DialogResult.Yes, FillMailInfo("cmdOK", "me"))
         Assert.Equal("me@example.com", m_objRegistry.gfnc_strRegistry(Title, "SendMailAddress"))
@@ -126,7 +120,7 @@ Public Class MailTests
 
     <Fact>
     Public Sub P11_NoCancelAndAnAddressWithoutAtStoreNoDetails()
-        Open()
+        m_frm = OpenMessenger()
         Dim lstBoxes As List(Of String) = RegisterSender("other@example.com", DialogResult.No, DialogResult.OK)
         Assert.Equal("うっかり八兵衛|送信元メールアドレスの登録を中止します。", lstBoxes(2))
         RegisterSender("third@example.com", DialogResult.Yes, FillMailInfo("cmdCancel", "me"))

@@ -23,13 +23,6 @@ Public Class ProgramTests
         Return m_objRegistry.gfnc_strRegistry(Title, strKey)
     End Function
 
-    Private Function Open() As frmCarelessMessenger
-        m_frm = New frmCarelessMessenger
-        m_frm.Show()
-        Application.DoEvents()
-        Return m_frm
-    End Function
-
     Private Function Picker() As ZenvaVex.UserControl.uctTimeS
         Return Find(Of ZenvaVex.UserControl.uctTimeS)(m_frm, "UctTimeS1")
     End Function
@@ -72,7 +65,7 @@ Public Class ProgramTests
         m_objRegistry.gfnc_blnSetRegistry(Title, "Time", "True")
         m_objRegistry.gfnc_blnSetRegistry(Title, "Message", "True")
         m_objRegistry.gfnc_blnSetRegistry(Title, "WaitSecond", "abc")
-        Open()
+        m_frm = OpenMessenger()
         Assert.Equal("テスト", m_frm.Text)
         Assert.True(Radio(1).Checked)
         Assert.True(Radio(3).Checked)
@@ -82,7 +75,7 @@ Public Class ProgramTests
     <Fact>
     Public Sub P2_ArmAtAClockTimeShowsItAndMinimises()
         m_objRegistry.gfnc_blnSetRegistry(Title, "Time", "True")
-        Open()
+        m_frm = OpenMessenger()
         Dim lstBoxes As List(Of String) = Arm("")
         Assert.Equal({"うっかり八兵衛|メッセージが登録されていません" & vbCrLf & "正しく入力してください"}, lstBoxes)
         Assert.Equal(FormWindowState.Normal, m_frm.WindowState)
@@ -96,7 +89,7 @@ Public Class ProgramTests
     <Fact>
     Public Sub P2_ClockTimeEqualOrEarlierThanNowIsTomorrowLaterIsToday()
         m_objRegistry.gfnc_blnSetRegistry(Title, "Time", "True")
-        Open()
+        m_frm = OpenMessenger()
         Dim datMinute As Date = Today.AddHours(Now.Hour).AddMinutes(Now.Minute)
         Picker.Value = datMinute
         Arm("同じ分")
@@ -112,7 +105,7 @@ Public Class ProgramTests
 
     <Fact>
     Public Sub P3_ArmAfterADelayAddsThePickersHoursAndMinutes()
-        Open()
+        m_frm = OpenMessenger()
         Picker.Value = #1:30:00 AM#
         Dim datBefore As Date = Now
         Arm("休憩おわり")
@@ -126,7 +119,7 @@ Public Class ProgramTests
     Public Sub P4_MessageModeWithZeroSecondsShowsAPlainBoxAndStaysOpen()
         m_objRegistry.gfnc_blnSetRegistry(Title, "Message", "True")
         m_objRegistry.gfnc_blnSetRegistry(Title, "WaitSecond", "0")
-        Open()
+        m_frm = OpenMessenger()
         Arm("お茶")
         Dim strAlarm As String = m_frm.Text.Substring(5, 8)
         Dim lstBoxes As List(Of String) = Answer(Sub() WaitFor(Function() Seen.Count > 0, 10), DialogResult.OK)
@@ -136,14 +129,14 @@ Public Class ProgramTests
 
     <Fact>
     Public Sub P6_FileQuitClosesTheProgram()
-        Open()
+        m_frm = OpenMessenger()
         Menu(m_frm, "終了QToolStripMenuItem").PerformClick()
         Assert.True(m_frm.IsDisposed)
     End Sub
 
     <Fact>
     Public Sub P7_TitleIsRegisteredAndShownABlankOneIsRefused()
-        Open()
+        m_frm = OpenMessenger()
         Answer(Sub() Menu(m_frm, "プログラムタイトルTToolStripMenuItem").PerformClick(), "買い物")
         Assert.Equal("買い物", Setting("Title"))
         Assert.Equal("買い物", m_frm.Text)
@@ -155,7 +148,7 @@ Public Class ProgramTests
 
     <Fact>
     Public Sub P8_StartConditionIsRegisteredAndTheRadiosAndPickerFollow()
-        Open()
+        m_frm = OpenMessenger()
         Menu(m_frm, "指定時刻TToolStripMenuItem").PerformClick()
         Assert.Equal("True", Setting("Time"))
         Assert.True(Radio(1).Checked)
@@ -169,7 +162,7 @@ Public Class ProgramTests
 
     <Fact>
     Public Sub P9_NotificationIsRegisteredAndTheRadiosFollow()
-        Open()
+        m_frm = OpenMessenger()
         Menu(m_frm, "メッセージMToolStripMenuItem1").PerformClick()
         Assert.Equal("True", Setting("Message"))
         Assert.True(Radio(3).Checked)
@@ -181,7 +174,7 @@ Public Class ProgramTests
 
     <Fact>
     Public Sub P10_SecondsAreRegisteredANonNumericEntryGivesTheErrorBoxAnd60()
-        Open()
+        m_frm = OpenMessenger()
         Dim itmSeconds As ToolStripMenuItem = Menu(m_frm, "メッセージ表示秒数SToolStripMenuItem1")
         Answer(Sub() itmSeconds.PerformClick(), "5")
         Assert.Equal("5", Setting("WaitSecond"))
@@ -193,14 +186,14 @@ Public Class ProgramTests
 
     <Fact>
     Public Sub P12_ReceiverAddressIsRegistered()
-        Open()
+        m_frm = OpenMessenger()
         Answer(Sub() Menu(m_frm, "送信先メールアドレスRToolStripMenuItem").PerformClick(), "you@example.com")
         Assert.Equal("you@example.com", Setting("ReceiveMailAddress"))
     End Sub
 
     <Fact>
     Public Sub P13_ClockRadioPutsNowOnThePickerDelayRadioPutsZero()
-        Open()
+        m_frm = OpenMessenger()
         Radio(1).Checked = True
         Assert.Equal(Format(Now, "HH:mm"), Format(Picker.Value, "HH:mm"))
         Radio(2).Checked = True
