@@ -200,6 +200,20 @@ Public Class LibraryTests
         lstEntry.SelectedIndex = 0
         Raise(lstEntry, "Click", EventArgs.Empty)
         Assert.Equal(25, ucl.SelectedIndex)
+
+        ' An even line count reaches one row further below the chosen row than above it.
+        For Each ctl As Control In {CType(ucl, Control), Host(New uctCheckedListBox)}
+            Dim strPrefix As String = If(ctl Is ucl, "", "chk")
+            Dim lstList As ListBox = Find(Of ListBox)(ctl, strPrefix & "ListView")
+            Dim lstPane As ListBox = Find(Of ListBox)(ctl, strPrefix & "ListEntry")
+            CType(ctl, Object).EntryLine = 4
+            lstList.SelectedIndex = 29
+            Raise(lstList, "DoubleClick", EventArgs.Empty)
+            Assert.Equal(Items(lstList).Skip(26), Items(lstPane))
+            lstPane.SelectedIndex = 3
+            Raise(lstPane, "Click", EventArgs.Empty)
+            If ctl Is ucl Then Assert.Equal(29, ucl.SelectedIndex) Else Assert.Equal("■ 30行目", lstList.Items(29))
+        Next
     End Sub
 
     <Fact>

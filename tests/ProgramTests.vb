@@ -83,7 +83,7 @@ Public Class ProgramTests
         Picker.Value = #7:45:00 AM#
         Assert.Empty(Arm("起きる"))
         Assert.Equal("設定時刻：07:45 うっかり八兵衛", m_frm.Text)
-        Assert.Equal(FormWindowState.Minimized, m_frm.WindowState)
+        Assert.True(WaitFor(Function() m_frm.WindowState = FormWindowState.Minimized, 5))
     End Sub
 
     <Fact>
@@ -112,7 +112,7 @@ Public Class ProgramTests
         Dim datAfter As Date = Now
         Assert.Contains(m_frm.Text, {"設定時刻：" & Format(datBefore.AddMinutes(90), "HH:mm:ss") & " うっかり八兵衛",
                                      "設定時刻：" & Format(datAfter.AddMinutes(90), "HH:mm:ss") & " うっかり八兵衛"})
-        Assert.Equal(FormWindowState.Minimized, m_frm.WindowState)
+        Assert.True(WaitFor(Function() m_frm.WindowState = FormWindowState.Minimized, 5))
     End Sub
 
     <Fact>

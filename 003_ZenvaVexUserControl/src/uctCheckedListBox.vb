@@ -121,8 +121,8 @@ Public Class uctCheckedListBox
             ' (rows 0-4) and row 29 gives -2 (rows 25-29).
             If m_intSelectedIndex < CInt((m_intEntryLine - 1) / 2) Then
                 m_intAdd = Math.Abs(CInt(m_intSelectedIndex - CInt((m_intEntryLine - 1) / 2)))
-            ElseIf m_intSelectedIndex > chkListView.Items.Count - CInt((m_intEntryLine - 1) / 2) - 1 Then
-                m_intAdd = Math.Abs(CInt(m_intSelectedIndex - (chkListView.Items.Count - CInt((m_intEntryLine - 1) / 2) - 1))) * -1
+            ElseIf m_intSelectedIndex > chkListView.Items.Count - m_intEntryLine + CInt((m_intEntryLine - 1) / 2) Then
+                m_intAdd = Math.Abs(CInt(m_intSelectedIndex - (chkListView.Items.Count - m_intEntryLine + CInt((m_intEntryLine - 1) / 2)))) * -1
             Else
                 m_intAdd = 0
             End If

@@ -279,10 +279,10 @@ Public Class uctListBox
                     ' -1, m_intAdd becomes 3, and the window still starts at row 0.
                     If m_intSelectedIndex < CInt((m_intEntryLine - 1) / 2) Then
                         m_intAdd = System.Math.Abs(m_intSelectedIndex - CInt((m_intEntryLine - 1) / 2))
-                    ElseIf m_intSelectedIndex > ListView.Items.Count - CInt((m_intEntryLine - 1) / 2) - 1 Then
+                    ElseIf m_intSelectedIndex > ListView.Items.Count - m_intEntryLine + CInt((m_intEntryLine - 1) / 2) Then
                         ' With 30 items and row 29 chosen, 29 > 27, so m_intAdd is -2 and the
                         ' window covers rows 25 to 29.
-                        m_intAdd = -1 * System.Math.Abs((m_intSelectedIndex - (ListView.Items.Count - CInt((m_intEntryLine - 1) / 2) - 1)))
+                        m_intAdd = -1 * System.Math.Abs((m_intSelectedIndex - (ListView.Items.Count - m_intEntryLine + CInt((m_intEntryLine - 1) / 2))))
                     Else
                         m_intAdd = 0
                     End If
