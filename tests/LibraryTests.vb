@@ -132,6 +132,15 @@ Public Class LibraryTests
         ucs.Value = #4/30/2024#
         Click(Find(Of uctNumericL)(ucs, "unlDay1"), "cmdUp")
         Assert.Equal(Nothing, ucs.Value)
+        ' The year, month and day wheels are read in that order whatever the culture's date order.
+        Dim objCulture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
+        Try
+            ucs.Value = #2/1/2003#
+            Assert.Equal(#2/1/2003#, ucs.Value)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = objCulture
+        End Try
     End Sub
 
     <Fact>
@@ -144,6 +153,11 @@ Public Class LibraryTests
         Dim ucb As uctBillion = Host(New uctBillion)
         ucb.Value = 9876543210.0
         Assert.Equal(9876543210.0, ucb.Value)
+        ' A negative value shows its digits without the sign.
+        ucm.Value = -42
+        Assert.Equal(42.0, ucm.Value)
+        ucb.Value = -42
+        Assert.Equal(42.0, ucb.Value)
     End Sub
 
     Private Shared Function Items(ByVal lst As ListBox) As String()
@@ -213,6 +227,24 @@ Public Class LibraryTests
             lstPane.SelectedIndex = 3
             Raise(lstPane, "Click", EventArgs.Empty)
             If ctl Is ucl Then Assert.Equal(29, ucl.SelectedIndex) Else Assert.Equal("■ 30行目", lstList.Items(29))
+
+            ' A table shorter than the pane fills it from its first row, and a click below its rows
+            ' changes nothing.
+            Dim tbl As New DataTable
+            tbl.Columns.Add("Name")
+            For Each strName As String In {"a", "b", "c"}
+                tbl.Rows.Add(strName)
+            Next
+            CType(ctl, Object).ValueDataTable = tbl
+            lstList.SelectedIndex = 2
+            Raise(lstList, "DoubleClick", EventArgs.Empty)
+            Assert.Equal(Items(lstList), Items(lstPane))
+            lstPane.SelectedIndex = -1
+            Raise(lstPane, "Click", EventArgs.Empty)
+            Assert.True(lstPane.Visible)
+            lstPane.SelectedIndex = 2
+            Raise(lstPane, "Click", EventArgs.Empty)
+            If ctl Is ucl Then Assert.Equal(2, ucl.SelectedIndex) Else Assert.Equal({"□ a", "□ b", "■ c"}, Items(lstList))
         Next
     End Sub
 

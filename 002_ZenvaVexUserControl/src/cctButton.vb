@@ -15,7 +15,7 @@ Public Class cctButton
     ''' </summary>
     Private m_colLeave As Color
     Private m_strWaveFileName As String = "C:\Users\demo\Downloads\CLICK_wav\ok\short6.wav"
-    Private m_intVolume As Integer = 100000
+    Private m_intVolume As Integer = 1000
 
     Private Sub msub_PlaySound()
         Dim lpstrCommand As String

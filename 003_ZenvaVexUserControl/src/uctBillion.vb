@@ -10,11 +10,12 @@ Public Class uctBillion
 
     ''' <summary>
     ''' Spreads the value over the selectors, unlNumeric10 holding the highest place and unlNumeric1
-    ''' the units. Format pads to ten digits, so 42 becomes "0000000042".
+    ''' the units. Format pads to ten digits, so 42 becomes "0000000042", and so does -42, as its
+    ''' sign has no place.
     ''' </summary>
     Private Sub msub_setValue(ByVal dblValue As Double)
         Dim strValue As String
-        strValue = Format(dblValue, "0000000000")
+        strValue = Format(Math.Abs(dblValue), "0000000000")
 
         ' Mid counts from 1, so position 1 is the leftmost digit.
         unlNumeric10.NumericValue = Mid(strValue, 1, 1)

@@ -84,6 +84,8 @@ Public Class uctCheckedListBox
 
     Private Sub chkListEntry_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkListEntry.Click
 
+        ' A click below the pane's rows selects none of them and changes nothing.
+        If chkListEntry.SelectedIndex = -1 Then Exit Sub
         ' Maps the clicked pane row back to a list index with the same offsets used to fill the
         ' pane. With 5 lines, selected row 10 and no shift, pane row 3 gives 10 - 2 + 3 = 11.
         m_intCheckIndex = CInt(m_intSelectedIndex - CInt((m_intEntryLine - 1) / 2) + chkListEntry.SelectedIndex + m_intAdd)
@@ -121,15 +123,15 @@ Public Class uctCheckedListBox
             ' (rows 0-4) and row 29 gives -2 (rows 25-29).
             If m_intSelectedIndex < CInt((m_intEntryLine - 1) / 2) Then
                 m_intAdd = Math.Abs(CInt(m_intSelectedIndex - CInt((m_intEntryLine - 1) / 2)))
-            ElseIf m_intSelectedIndex > chkListView.Items.Count - m_intEntryLine + CInt((m_intEntryLine - 1) / 2) Then
-                m_intAdd = Math.Abs(CInt(m_intSelectedIndex - (chkListView.Items.Count - m_intEntryLine + CInt((m_intEntryLine - 1) / 2)))) * -1
+            ElseIf m_intSelectedIndex > Math.Max(chkListView.Items.Count - m_intEntryLine, 0) + CInt((m_intEntryLine - 1) / 2) Then
+                m_intAdd = Math.Abs(CInt(m_intSelectedIndex - (Math.Max(chkListView.Items.Count - m_intEntryLine, 0) + CInt((m_intEntryLine - 1) / 2)))) * -1
             Else
                 m_intAdd = 0
             End If
 
             chkListEntry.Items.Clear()
 
-            For intX = 0 To m_intEntryLine - 1
+            For intX = 0 To Math.Min(m_intEntryLine, chkListView.Items.Count) - 1
                 intY = CInt(m_intSelectedIndex - CInt((m_intEntryLine - 1) / 2) + intX + m_intAdd)
                 chkListEntry.Items.Add(System.String.Concat(m_strChecked(intY), " ", m_strItemName(intY)))
             Next
@@ -141,7 +143,7 @@ Public Class uctCheckedListBox
             chkListEntry.Visible = True
         Else
             ' Only rows shown in the pane can have changed, so only they are rewritten.
-            For intX = 0 To m_intEntryLine - 1
+            For intX = 0 To Math.Min(m_intEntryLine, chkListView.Items.Count) - 1
                 intY = CInt(m_intSelectedIndex - CInt((m_intEntryLine - 1) / 2) + intX + m_intAdd)
                 chkListView.Items(intY) = System.String.Concat(m_strChecked(intY), " ", m_strItemName(intY))
 

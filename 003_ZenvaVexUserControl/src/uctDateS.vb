@@ -32,14 +32,14 @@ Public Class uctDateS
 
     Private Function mfnc_datValue() As Date
         Try
-            ' The text is built as YY/MM/DD from single digits. DateValue reads it, so the current
-            ' culture settings decide the field order and the century of the two-digit year.
-            mfnc_datValue = DateValue(Me.unlYear2.NumericValue & _
+            ' The text is built as YY/MM/DD from single digits and read in that field order. The
+            ' current culture decides the century of the two-digit year.
+            mfnc_datValue = Date.ParseExact(Me.unlYear2.NumericValue & _
                 Me.unlYear1.NumericValue & "/" & _
                 Me.unsMonth2.NumericValue & _
                 Me.unlMonth1.NumericValue & "/" & _
                 Me.unsDay2.NumericValue & _
-                Me.unlDay1.NumericValue)
+                Me.unlDay1.NumericValue, "yy'/'MM'/'dd", Nothing)
         Catch e As Exception
             ' An impossible combination, such as month 00 or day 31 in a 30-day month, gives the
             ' default Date value instead of an exception.

@@ -60,6 +60,8 @@ Public Class uctListBox
     '入力リストの選択の変更
     Private Sub ListEntry_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListEntry.Click
         '選択された入力リストをプレビューに反映
+        ' A tap below the picker's rows selects none of them and changes nothing.
+        If ListEntry.SelectedIndex = -1 Then Exit Sub
         m_intCheckIndex = m_intSelectedIndex - CInt((m_intEntryLine - 1) / 2) + ListEntry.SelectedIndex + m_intAdd
         ' Maps the tapped picker row back to its list index. With 5 rows, half is 2. If row 0 was
         ' chosen, m_intAdd is 2, so tapping the fourth row gives 0-2+3+2 = 3.
@@ -279,17 +281,17 @@ Public Class uctListBox
                     ' -1, m_intAdd becomes 3, and the window still starts at row 0.
                     If m_intSelectedIndex < CInt((m_intEntryLine - 1) / 2) Then
                         m_intAdd = System.Math.Abs(m_intSelectedIndex - CInt((m_intEntryLine - 1) / 2))
-                    ElseIf m_intSelectedIndex > ListView.Items.Count - m_intEntryLine + CInt((m_intEntryLine - 1) / 2) Then
+                    ElseIf m_intSelectedIndex > Math.Max(ListView.Items.Count - m_intEntryLine, 0) + CInt((m_intEntryLine - 1) / 2) Then
                         ' With 30 items and row 29 chosen, 29 > 27, so m_intAdd is -2 and the
                         ' window covers rows 25 to 29.
-                        m_intAdd = -1 * System.Math.Abs((m_intSelectedIndex - (ListView.Items.Count - m_intEntryLine + CInt((m_intEntryLine - 1) / 2))))
+                        m_intAdd = -1 * System.Math.Abs((m_intSelectedIndex - (Math.Max(ListView.Items.Count - m_intEntryLine, 0) + CInt((m_intEntryLine - 1) / 2))))
                     Else
                         m_intAdd = 0
                     End If
                     '入力定型要素をクリア
                     ListEntry.Items.Clear()
                     '選択項目を中心に入力定型を作成
-                    For i = 0 To m_intEntryLine - 1
+                    For i = 0 To Math.Min(m_intEntryLine, ListView.Items.Count) - 1
                         ' CInt rounds half to even, so 4 lines give a half of 2 and 6 lines also
                         ' give 2.
                         j = m_intSelectedIndex - CInt((m_intEntryLine - 1) / 2) + i + m_intAdd
@@ -303,7 +305,7 @@ Public Class uctListBox
                 Case Else
                     ' Reuses m_intSelectedIndex and m_intAdd from opening. ListView stays disabled
                     ' while the picker is open, so neither value can change in between.
-                    For i = 0 To m_intEntryLine - 1
+                    For i = 0 To Math.Min(m_intEntryLine, ListView.Items.Count) - 1
                         j = m_intSelectedIndex - CInt((m_intEntryLine - 1) / 2) + i + m_intAdd
                         'プレビューに設定
                         ListView.Items(j) = m_strItemName(j)

@@ -15,11 +15,11 @@ Public Class uctMillion
 
     ''' <summary>
     ''' Pads to seven digits, e.g. 12345 gives "0012345". Only the first seven characters are read,
-    ''' so 12345678 shows 1234567. A negative value puts "-" first, and CInt cannot convert it.
+    ''' so 12345678 shows 1234567. A negative value shows its digits without the sign.
     ''' </summary>
     Private Sub msub_setValue(ByVal dblValue As Double)
         Dim strValue As String
-        strValue = Format(dblValue, "0000000")
+        strValue = Format(Math.Abs(dblValue), "0000000")
         Me.unlNumeric7.NumericValue = CInt(Mid(strValue, 1, 1))
         Me.unlNumeric6.NumericValue = CInt(Mid(strValue, 2, 1))
         Me.unlNumeric5.NumericValue = CInt(Mid(strValue, 3, 1))
