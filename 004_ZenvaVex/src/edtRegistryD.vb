@@ -39,9 +39,9 @@ Public Class edtRegistryD
             With Microsoft.Win32.Registry.CurrentUser
                 ' Opened writable because DeleteValue needs it. A missing subkey gives Nothing, so
                 ' the next line throws and the result is False.
-                Dim RegKey As Microsoft.Win32.RegistryKey = .OpenSubKey(strSubKey, True)
-                RegKey.DeleteValue(strKey)
-                RegKey.Close()
+                Using RegKey As Microsoft.Win32.RegistryKey = .OpenSubKey(strSubKey, True)
+                    RegKey.DeleteValue(strKey)
+                End Using
             End With
             blnRet = True
         Catch ex As Exception
@@ -126,8 +126,9 @@ Public Class edtRegistryD
                 If Not RegKey Is Nothing Then
                     ' CInt(Nothing) is 0, so a missing value also reads as 0. Numeric text such as
                     ' "42" converts; other text throws and gives 0.
-                    intRet = CInt(RegKey.GetValue(strKey))
-                    RegKey.Close()
+                    Using RegKey
+                        intRet = CInt(RegKey.GetValue(strKey))
+                    End Using
                 End If
             End With
         Catch ex As Exception
@@ -146,8 +147,9 @@ Public Class edtRegistryD
                 If Not RegKey Is Nothing Then
                     ' Only a string value casts. Any other kind throws and returns Nothing, as a
                     ' missing value does.
-                    strRet = DirectCast(RegKey.GetValue(strKey), String)
-                    RegKey.Close()
+                    Using RegKey
+                        strRet = DirectCast(RegKey.GetValue(strKey), String)
+                    End Using
                 End If
             End With
         Catch ex As Exception
@@ -163,8 +165,9 @@ Public Class edtRegistryD
                 Dim RegKey As Microsoft.Win32.RegistryKey = .OpenSubKey(strSubKey, False)
                 If Not RegKey Is Nothing Then
                     ' Only a multi-string value casts to String().
-                    strRet = DirectCast(RegKey.GetValue(strKey), String())
-                    RegKey.Close()
+                    Using RegKey
+                        strRet = DirectCast(RegKey.GetValue(strKey), String())
+                    End Using
                 End If
             End With
         Catch ex As Exception
@@ -180,8 +183,9 @@ Public Class edtRegistryD
                 Dim RegKey As Microsoft.Win32.RegistryKey = .OpenSubKey(strSubKey, False)
                 If Not RegKey Is Nothing Then
                     ' Only a binary value casts to Byte().
-                    bytRet = DirectCast(RegKey.GetValue(strKey), Byte())
-                    RegKey.Close()
+                    Using RegKey
+                        bytRet = DirectCast(RegKey.GetValue(strKey), Byte())
+                    End Using
                 End If
             End With
         Catch ex As Exception
