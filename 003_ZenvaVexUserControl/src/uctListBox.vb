@@ -59,9 +59,9 @@ Public Class uctListBox
 
     '入力リストの選択の変更
     Private Sub ListEntry_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListEntry.Click
-        '選択された入力リストをプレビューに反映
         ' A tap below the picker's rows selects none of them and changes nothing.
         If ListEntry.SelectedIndex = -1 Then Exit Sub
+        '選択された入力リストをプレビューに反映
         m_intCheckIndex = m_intSelectedIndex - CInt((m_intEntryLine - 1) / 2) + ListEntry.SelectedIndex + m_intAdd
         ' Maps the tapped picker row back to its list index. With 5 rows, half is 2. If row 0 was
         ' chosen, m_intAdd is 2, so tapping the fourth row gives 0-2+3+2 = 3.
