@@ -12,7 +12,7 @@ mkdir -p stubs/bin
 gcc -shared -fPIC -o stubs/bin/libwinmm.so stubs/winmm.c
 case "${1:-}" in
   test) dotnet test ZenvaVex.sln ;;
-  program) dotnet build 001_ZenvaVex/src/ZenvaVex.vbproj && mono 001_ZenvaVex/src/bin/Debug/net48/ZenvaVex.exe ;;
+  program) dotnet build ZenvaVex/ZenvaVex.vbproj && mono ZenvaVex/bin/Debug/net48/ZenvaVex.exe ;;
   example) dotnet build example/ZenvaVexExample.vbproj && mono example/bin/Debug/net48/ZenvaVexExample.exe ;;
   *) echo "usage: $0 test|program|example" >&2; exit 2 ;;
 esac
