@@ -41,7 +41,7 @@ Public Class uctListBox
     End Sub
 
     'リサイズイベント
-    Private Sub uctCheckedListBox_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub uctListBox_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         '項目の高さを調整
         Call msub_setEnrtyHeight()
     End Sub

@@ -5,7 +5,7 @@ Public Class uctTimeL
     ''' <summary>
     ''' Caps each tens digit: hours at 2, minutes and seconds at 5.
     ''' </summary>
-    Private Sub uctTimeS_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub uctTimeL_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         unsHour2.MaxValue = 2
         unsMinute2.MaxValue = 5
         unsSecond2.MaxValue = 5
