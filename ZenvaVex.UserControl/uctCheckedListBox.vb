@@ -42,7 +42,7 @@ Public Class uctCheckedListBox
 
         ' Sample 30-row table so the control shows content before a caller sets ValueDataTable.
         Me.ValueDataTable = mfnc_objDataTable(30, 1)
-        msub_setEnrtyHeight()
+        msub_setEntryHeight()
 
 
     End Sub
@@ -264,7 +264,7 @@ Public Class uctCheckedListBox
                 Exit Property
             End If
             m_intEntryLine = Value
-            msub_setEnrtyHeight()
+            msub_setEntryHeight()
 
 
         End Set
@@ -274,7 +274,7 @@ Public Class uctCheckedListBox
     Public WriteOnly Property EntryFont() As System.Drawing.Font
         Set(ByVal Value As System.Drawing.Font)
             chkListEntry.Font = Value
-            msub_setEnrtyHeight()
+            msub_setEntryHeight()
         End Set
     End Property
 
@@ -304,7 +304,7 @@ Public Class uctCheckedListBox
     '---------------------------------------------------------------------
     '控えめオートサイズ
     '---------------------------------------------------------------------
-    Private Sub msub_setEnrtyHeight()
+    Private Sub msub_setEntryHeight()
 
         chkListView.Height = Me.Height
 
@@ -351,7 +351,7 @@ Public Class uctCheckedListBox
     End Property
 
     Private Sub uctCheckedListBox_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
-        msub_setEnrtyHeight()
+        msub_setEntryHeight()
     End Sub
 
 End Class

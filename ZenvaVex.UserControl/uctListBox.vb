@@ -36,14 +36,14 @@ Public Class uctListBox
         '定形テーブルを作成(行数30行)
         Me.ValueDataTable() = mfnc_objDataTable(30, 1)
         '項目の高さを調整
-        msub_setEnrtyHeight()
+        msub_setEntryHeight()
         ' InitializeComponent() 呼び出しの後で初期化を追加します。
     End Sub
 
     'リサイズイベント
     Private Sub uctListBox_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         '項目の高さを調整
-        Call msub_setEnrtyHeight()
+        Call msub_setEntryHeight()
     End Sub
 
     'プレビュー情報
@@ -142,7 +142,7 @@ Public Class uctListBox
                 Exit Property
             End If
             m_intEntryLine = value
-            Call msub_setEnrtyHeight()
+            Call msub_setEntryHeight()
         End Set
     End Property
     '入力フォントプロパティ
@@ -151,7 +151,7 @@ Public Class uctListBox
             ' The picker height depends on the font size, so it is recalculated.
             ListEntry.Font = Value
             '項目の高さを調整
-            Call msub_setEnrtyHeight()
+            Call msub_setEntryHeight()
         End Set
     End Property
     'プレビューフォントプロパティ
@@ -241,7 +241,7 @@ Public Class uctListBox
 
     End Function
     '項目の高さを調整
-    Private Sub msub_setEnrtyHeight()
+    Private Sub msub_setEntryHeight()
         'プレビューをコントロールの高さよりちょっと高く設定してクリップ状態にする
         ListView.Height = Me.Height
         '入力リストの高さ=フォント * 1.5(傾き) * 行数 + 余白4
