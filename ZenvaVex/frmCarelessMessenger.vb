@@ -5,8 +5,8 @@
 Public Class frmCarelessMessenger
 
     Private m_strTitle As String
-    Private m_datArertTime As Date
-    Private m_strArertTime As String
+    Private m_datAlertTime As Date
+    Private m_strAlertTime As String
     Private m_strCheckTime As String
     Private m_strFormatString As String
     Private m_strViewFormatString As String
@@ -85,7 +85,7 @@ Public Class frmCarelessMessenger
 
         Me.WindowState = System.Windows.Forms.FormWindowState.Minimized
 
-        m_datArertTime = Now
+        m_datAlertTime = Now
         If RadioButton1.Checked Then
             ' Minute precision for a clock time. Delay mode uses seconds so it keeps the start
             ' second.
@@ -96,10 +96,10 @@ Public Class frmCarelessMessenger
             ' earlier than now is moved to the next day. For example, at 23:10 a choice of 07:00
             ' fires at 07:00 tomorrow.
             If Format(Now(), "HH:mm") < Format(UctTimeS1.Value, "HH:mm") Then
-                m_datArertTime = CDate(Format(Now(), "yyyy/MM/dd") & " " & _
+                m_datAlertTime = CDate(Format(Now(), "yyyy/MM/dd") & " " & _
                                  Format(UctTimeS1.Value, "HH:mm") & ":00")
             Else
-                m_datArertTime = CDate(Format(DateAdd(DateInterval.Day, 1, Now()), "yyyy/MM/dd") & " " & _
+                m_datAlertTime = CDate(Format(DateAdd(DateInterval.Day, 1, Now()), "yyyy/MM/dd") & " " & _
                                  Format(UctTimeS1.Value, "HH:mm") & ":00")
             End If
         Else
@@ -108,14 +108,14 @@ Public Class frmCarelessMessenger
 
             ' Delay mode adds the picker's hours and minutes to the moment of pressing and ignores
             ' its seconds. For example, 01:30 pressed at 10:00:15 fires at 11:30:15.
-            m_datArertTime = DateAdd(DateInterval.Hour, Hour(UctTimeS1.Value), m_datArertTime)
-            m_datArertTime = DateAdd(DateInterval.Minute, Minute(UctTimeS1.Value), m_datArertTime)
+            m_datAlertTime = DateAdd(DateInterval.Hour, Hour(UctTimeS1.Value), m_datAlertTime)
+            m_datAlertTime = DateAdd(DateInterval.Minute, Minute(UctTimeS1.Value), m_datAlertTime)
 
         End If
-        Me.Text = "設定時刻：" & Format(m_datArertTime, m_strViewFormatString) & " " & m_strTitle
+        Me.Text = "設定時刻：" & Format(m_datAlertTime, m_strViewFormatString) & " " & m_strTitle
 
         ' Must use the same format as the tick check, or the string comparison breaks.
-        m_strArertTime = Format(m_datArertTime, m_strFormatString)
+        m_strAlertTime = Format(m_datAlertTime, m_strFormatString)
 
         Timer1.Enabled = True
 
@@ -137,7 +137,7 @@ Public Class frmCarelessMessenger
 
             ' Both strings are fixed-width digits, most significant unit first, so string order
             ' matches time order. Using <= still fires if a tick was missed.
-            If m_strArertTime <= m_strCheckTime Then
+            If m_strAlertTime <= m_strCheckTime Then
                 ' Set before notifying. In mail mode the timer keeps running, and this flag stops
                 ' a second send on later ticks.
                 m_blnChecked = True
@@ -150,12 +150,12 @@ Public Class frmCarelessMessenger
                     ' With 0 seconds, a plain MsgBox waits for the user and the window stays open
                     ' afterwards.
                     If m_intWaitSecond = 0 Then
-                        MsgBox("指定時刻　" & Format(m_datArertTime, m_strViewFormatString) & vbCrLf & vbCrLf & _
+                        MsgBox("指定時刻　" & Format(m_datAlertTime, m_strViewFormatString) & vbCrLf & vbCrLf & _
                                 TextBox1.Text.Trim, MsgBoxStyle.Information, m_strTitle)
                     Else
                         ' Popup returns -1 when it times out without a click. A click closes the
                         ' window. A timeout means nobody saw the message, so it is mailed instead.
-                        If mfnc_blnFadeOutMessage("指定時刻　" & Format(m_datArertTime, m_strViewFormatString) & vbCrLf & vbCrLf & _
+                        If mfnc_blnFadeOutMessage("指定時刻　" & Format(m_datAlertTime, m_strViewFormatString) & vbCrLf & vbCrLf & _
                                 TextBox1.Text.Trim, MsgBoxStyle.Information, m_strTitle, m_intWaitSecond) Then
                             Me.Close()
                         Else
@@ -229,7 +229,7 @@ Public Class frmCarelessMessenger
             mfnc_blnSendMail = objMailer.gfnc_blnSendMail(m_objRegistry.gfnc_strRegistry( _
                                             My.Application.Info.Title, "ReceiveMailAddress", False), _
                                             m_strTitle, _
-                                            "指定時刻　" & Format(m_datArertTime, m_strViewFormatString) & vbCrLf & vbCrLf & _
+                                            "指定時刻　" & Format(m_datAlertTime, m_strViewFormatString) & vbCrLf & vbCrLf & _
                                             TextBox1.Text.Trim, "")
         Catch ex As Exception
         End Try

@@ -100,7 +100,7 @@ Public Class ProgramTests
     End Sub
 
     Private Function AlarmTime() As Date
-        Return CDate(GetType(frmCarelessMessenger).GetField("m_datArertTime", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(m_frm))
+        Return CDate(GetType(frmCarelessMessenger).GetField("m_datAlertTime", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(m_frm))
     End Function
 
     <Fact>
