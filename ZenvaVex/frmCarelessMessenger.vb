@@ -263,16 +263,16 @@ Public Class frmCarelessMessenger
 
     Private Function mfnc_blnFadeOutMessage(ByVal Prompt As Object, ByVal objMsgBoxStyle As MsgBoxStyle, ByVal Title As Object, ByVal ViewSecond As Integer) As Boolean
 
-        Dim HWnd As Long
+        Dim lngRet As Long
         Dim WshShell As Object
 
         mfnc_blnFadeOutMessage = False
         WshShell = CreateObject("Wscript.Shell")
-        HWnd = WshShell.Popup(Prompt, ViewSecond, Title, objMsgBoxStyle)
+        lngRet = WshShell.Popup(Prompt, ViewSecond, Title, objMsgBoxStyle)
         WshShell = Nothing
 
         ' Any return other than -1 means the user dismissed the box.
-        If HWnd <> -1 Then
+        If lngRet <> -1 Then
             mfnc_blnFadeOutMessage = True
         End If
 
