@@ -88,7 +88,7 @@ Public Class uctCheckedListBox
         If chkListEntry.SelectedIndex = -1 Then Exit Sub
         ' Maps the clicked pane row back to a list index with the same offsets used to fill the
         ' pane. With 5 lines, selected row 10 and no shift, pane row 3 gives 10 - 2 + 3 = 11.
-        m_intCheckIndex = CInt(m_intSelectedIndex - CInt((m_intEntryLine - 1) / 2) + chkListEntry.SelectedIndex + m_intAdd)
+        m_intCheckIndex = m_intSelectedIndex - CInt((m_intEntryLine - 1) / 2) + chkListEntry.SelectedIndex + m_intAdd
 
         If m_strChecked(m_intCheckIndex) = "□" Then
             m_strChecked(m_intCheckIndex) = "■"
@@ -106,9 +106,6 @@ Public Class uctCheckedListBox
     Private Sub msub_setEntry()
         Dim intX As Integer = 0
         Dim intY As Integer
-        Dim strI As String = ""
-        Dim strEnemy As String = ""
-        Dim intCurrent As Integer = 0
 
         ' An empty list has nothing to open.
         If chkListView.Items.Count = 0 Then
@@ -122,9 +119,9 @@ Public Class uctCheckedListBox
             ' Keeps the window inside the list. With 5 lines and 30 rows, row 0 gives a shift of 2
             ' (rows 0-4) and row 29 gives -2 (rows 25-29).
             If m_intSelectedIndex < CInt((m_intEntryLine - 1) / 2) Then
-                m_intAdd = Math.Abs(CInt(m_intSelectedIndex - CInt((m_intEntryLine - 1) / 2)))
+                m_intAdd = Math.Abs(m_intSelectedIndex - CInt((m_intEntryLine - 1) / 2))
             ElseIf m_intSelectedIndex > Math.Max(chkListView.Items.Count - m_intEntryLine, 0) + CInt((m_intEntryLine - 1) / 2) Then
-                m_intAdd = Math.Abs(CInt(m_intSelectedIndex - (Math.Max(chkListView.Items.Count - m_intEntryLine, 0) + CInt((m_intEntryLine - 1) / 2)))) * -1
+                m_intAdd = Math.Abs(m_intSelectedIndex - (Math.Max(chkListView.Items.Count - m_intEntryLine, 0) + CInt((m_intEntryLine - 1) / 2))) * -1
             Else
                 m_intAdd = 0
             End If
@@ -132,7 +129,7 @@ Public Class uctCheckedListBox
             chkListEntry.Items.Clear()
 
             For intX = 0 To Math.Min(m_intEntryLine, chkListView.Items.Count) - 1
-                intY = CInt(m_intSelectedIndex - CInt((m_intEntryLine - 1) / 2) + intX + m_intAdd)
+                intY = m_intSelectedIndex - CInt((m_intEntryLine - 1) / 2) + intX + m_intAdd
                 chkListEntry.Items.Add(System.String.Concat(m_strChecked(intY), " ", m_strItemName(intY)))
             Next
 
@@ -144,7 +141,7 @@ Public Class uctCheckedListBox
         Else
             ' Only rows shown in the pane can have changed, so only they are rewritten.
             For intX = 0 To Math.Min(m_intEntryLine, chkListView.Items.Count) - 1
-                intY = CInt(m_intSelectedIndex - CInt((m_intEntryLine - 1) / 2) + intX + m_intAdd)
+                intY = m_intSelectedIndex - CInt((m_intEntryLine - 1) / 2) + intX + m_intAdd
                 chkListView.Items(intY) = System.String.Concat(m_strChecked(intY), " ", m_strItemName(intY))
 
             Next

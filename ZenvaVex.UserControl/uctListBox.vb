@@ -264,8 +264,6 @@ Public Class uctListBox
     Private Sub msub_setEntry()
         Dim i As Integer = 0
         Dim j As Integer
-        Dim Z As String = ""
-        Dim strComma As String = ""
         j = 0
         'エントリしないリストかアイテムが入っていなかったりしたらなにもしない
         If ListView.Items.Count = 0 Then

@@ -29,7 +29,7 @@ Public Class uctTimeL
         Try
             strDateTim = unsHour2.NumericValue & unlHour1.NumericValue & ":" & unsMinute2.NumericValue & unlMinute1.NumericValue & ":" & unsSecond2.NumericValue & unlSecond1.NumericValue & "." & 1
             ' Digits that form no valid time return Nothing, the DateTime default.
-            mfnc_datValue = CDate(TimeValue(strDateTim))
+            mfnc_datValue = TimeValue(strDateTim)
         Catch ex As Exception
             mfnc_datValue = Nothing
             Exit Function

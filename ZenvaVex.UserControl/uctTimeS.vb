@@ -24,7 +24,7 @@ Public Class uctTimeS
         Try
             strDateTim = unsHour2.NumericValue & unlHour1.NumericValue & ":" & unsMinute2.NumericValue & unlMinute1.NumericValue & ":00" & "." & 1
             ' Digits that form no valid time return Nothing, the DateTime default.
-            mfnc_datValue = CDate(TimeValue(strDateTim))
+            mfnc_datValue = TimeValue(strDateTim)
         Catch ex As Exception
             mfnc_datValue = Nothing
             Exit Function
