@@ -42,7 +42,7 @@ Public Class LibraryTests
     End Function
 
     <Fact>
-    Public Sub L1_SmallWheelWrapsAtItsMaxValue()
+    Public Sub SmallWheelWrapsAtItsMaxValue()
         Dim uns As uctNumericS = Host(New uctNumericS)
         Click(uns, "cmdUp", 3)
         Assert.Equal(3, uns.NumericValue)
@@ -59,7 +59,7 @@ Public Class LibraryTests
     End Sub
 
     <Fact>
-    Public Sub L1_LargeWheelWrapsAtNineAndPlusFiveWraps()
+    Public Sub LargeWheelWrapsAtNineAndPlusFiveWraps()
         Dim unl As uctNumericL = Host(New uctNumericL)
         Click(unl, "cmdDown")
         Assert.Equal(9, unl.NumericValue)
@@ -74,7 +74,7 @@ Public Class LibraryTests
     End Sub
 
     <Fact>
-    Public Sub L1_WheelTextBoxTakesOneDigitOnly()
+    Public Sub WheelTextBoxTakesOneDigitOnly()
         Dim txt As cctTextBox = Find(Of cctTextBox)(Host(New uctNumericL), "txtNumeric")
         txt.SelectAll()
         Assert.True(Typed(txt, "4"c))
@@ -110,7 +110,7 @@ Public Class LibraryTests
     End Sub
 
     <Fact>
-    Public Sub L2_TimePickersSetAndReadTheirTime()
+    Public Sub TimePickersSetAndReadTheirTime()
         Dim ucs As uctTimeS = Host(New uctTimeS)
         ucs.Value = #1:45:30 PM#
         Assert.Equal("13:45:00", Format(ucs.Value, "HH:mm:ss"))
@@ -120,7 +120,7 @@ Public Class LibraryTests
     End Sub
 
     <Fact>
-    Public Sub L3_DatePickersSetAndReadTheirDateAnImpossibleOneIsNothing()
+    Public Sub DatePickersSetAndReadTheirDateAnImpossibleOneIsNothing()
         Dim ucs As uctDateS = Host(New uctDateS)
         ucs.Value = #12/15/2024#
         Assert.Equal(#12/15/2024#, ucs.Value)
@@ -144,7 +144,7 @@ Public Class LibraryTests
     End Sub
 
     <Fact>
-    Public Sub L4_CountersSetAndReadTheirDigits()
+    Public Sub CountersSetAndReadTheirDigits()
         Dim ucm As uctMillion = Host(New uctMillion)
         ucm.Value = 1234567
         Assert.Equal(1234567.0, ucm.Value)
@@ -165,7 +165,7 @@ Public Class LibraryTests
     End Function
 
     <Fact>
-    Public Sub L5_ListBoxPaneSelectsTheClickedRowCancelCloses()
+    Public Sub ListBoxPaneSelectsTheClickedRowCancelCloses()
         Dim ucl As uctListBox = Host(New uctListBox)
         Dim lstView As ListBox = Find(Of ListBox)(ucl, "ListView")
         Dim lstEntry As ListBox = Find(Of ListBox)(ucl, "ListEntry")
@@ -197,7 +197,7 @@ Public Class LibraryTests
     End Sub
 
     <Fact>
-    Public Sub L5_ListBoxPaneShiftsInsideTheListAtEitherEnd()
+    Public Sub ListBoxPaneShiftsInsideTheListAtEitherEnd()
         Dim ucl As uctListBox = Host(New uctListBox)
         Dim lstView As ListBox = Find(Of ListBox)(ucl, "ListView")
         Dim lstEntry As ListBox = Find(Of ListBox)(ucl, "ListEntry")
@@ -249,7 +249,7 @@ Public Class LibraryTests
     End Sub
 
     <Fact>
-    Public Sub L5_L6_BadEntryLineOrProgramNameIsRefusedWithABox()
+    Public Sub BadEntryLineOrProgramNameIsRefusedWithABox()
         For Each ctl As Control In {CType(New uctListBox, Control), New uctCheckedListBox}
             Host(ctl)
             Dim objList As Object = ctl
@@ -269,7 +269,7 @@ Public Class LibraryTests
     End Sub
 
     <Fact>
-    Public Sub L6_CheckedListBoxClickTogglesTheRowsMark()
+    Public Sub CheckedListBoxClickTogglesTheRowsMark()
         Dim ucc As uctCheckedListBox = Host(New uctCheckedListBox)
         Dim lstView As ListBox = Find(Of ListBox)(ucc, "chkListView")
         Dim lstEntry As ListBox = Find(Of ListBox)(ucc, "chkListEntry")
@@ -295,7 +295,7 @@ Public Class LibraryTests
     End Sub
 
     <Fact>
-    Public Sub L7_ButtonColoursFollowTheMouse()
+    Public Sub ButtonColoursFollowTheMouse()
         Dim cmd As cctButton = Host(New cctButton With {.ClickColor = Color.Red, .HoverColor = Color.Green, .LeaveColor = Color.Blue})
         Assert.Equal(Color.Blue, cmd.BackColor)
         Raise(cmd, "MouseHover", EventArgs.Empty)
@@ -309,7 +309,7 @@ Public Class LibraryTests
     End Sub
 
     <Fact>
-    Public Sub L7_ClickPlaysTheWaveFileAtItsVolumeListBoxesHandItOn()
+    Public Sub ClickPlaysTheWaveFileAtItsVolumeListBoxesHandItOn()
         Dim cmd As cctButton = Host(New cctButton With {.WaveFileName = "/sounds/ok.wav", .Volume = 500, .ClickColor = Color.Red})
         Dim strCommands As String = StandardError(Sub() cmd.PerformClick())
         Assert.Equal(Color.Red, cmd.BackColor)

@@ -2,7 +2,7 @@ Imports Microsoft.Win32
 Imports ZenvaVex
 
 ''' <summary>
-''' The jobs that notify by popup and by mail, and the sender's registration that they send with.
+''' Notifying by popup and by mail, and the sender's registration that they send with.
 ''' </summary>
 Public Class MailTests
     Implements IDisposable
@@ -60,7 +60,7 @@ Public Class MailTests
     End Sub
 
     <Fact>
-    Public Sub P5_MailModeSendsTheMessageToTheReceiverAndCloses()
+    Public Sub MailModeSendsTheMessageToTheReceiverAndCloses()
         Dim strAlarm As String = ArmMail()
         Assert.Empty(Answer(Sub() WaitFor(Function() m_frm.IsDisposed, 10)))
         Assert.True(m_frm.IsDisposed)
@@ -68,7 +68,7 @@ Public Class MailTests
     End Sub
 
     <Fact>
-    Public Sub P5_MailThatCannotBeSentShowsTheFailureBox()
+    Public Sub MailThatCannotBeSentShowsTheFailureBox()
         m_objServer.Dispose()
         ArmMail()
         Dim lstBoxes As List(Of String) = Answer(Sub() WaitFor(Function() Seen.Count > 0, 10), DialogResult.OK)
@@ -77,7 +77,7 @@ Public Class MailTests
     End Sub
 
     <Fact>
-    Public Sub P4_PopupClickedClosesTheProgramWithoutMail()
+    Public Sub PopupClickedClosesTheProgramWithoutMail()
         m_objRegistry.gfnc_blnSetRegistry(Title, "Message", "True")
         Dim strAlarm As String = ArmMail()
         Dim lstBoxes As List(Of String) = Answer(Sub() WaitFor(Function() m_frm.IsDisposed, 10), DialogResult.OK)
@@ -87,7 +87,7 @@ Public Class MailTests
     End Sub
 
     <Fact>
-    Public Sub P4_PopupTimedOutMailsTheMessageAndCloses()
+    Public Sub PopupTimedOutMailsTheMessageAndCloses()
         m_objRegistry.gfnc_blnSetRegistry(Title, "Message", "True")
         m_objRegistry.gfnc_blnSetRegistry(Title, "WaitSecond", "1")
         Dim strAlarm As String = ArmMail()
@@ -107,7 +107,7 @@ Public Class MailTests
     End Sub
 
     <Fact>
-    Public Sub P11_SenderAndItsDetailsAreRegistered()
+    Public Sub SenderAndItsDetailsAreRegistered()
         m_frm = OpenMessenger()
         Dim strSubKey As String = Title & "\me@example.com"
         RegisterSender("me@example.com", DialogResult.Yes, FillMailInfo("cmdOK", "me"))
@@ -119,7 +119,7 @@ Public Class MailTests
     End Sub
 
     <Fact>
-    Public Sub P11_NoCancelAndAnAddressWithoutAtStoreNoDetails()
+    Public Sub NoCancelAndAnAddressWithoutAtStoreNoDetails()
         m_frm = OpenMessenger()
         Dim lstBoxes As List(Of String) = RegisterSender("other@example.com", DialogResult.No, DialogResult.OK)
         Assert.Equal("うっかり八兵衛|送信元メールアドレスの登録を中止します。", lstBoxes(2))

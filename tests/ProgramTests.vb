@@ -2,7 +2,7 @@ Imports Microsoft.Win32
 Imports ZenvaVex
 
 ''' <summary>
-''' The jobs of frmCarelessMessenger, driven through its controls and menus.
+''' What frmCarelessMessenger does, driven through its controls and menus.
 ''' </summary>
 Public Class ProgramTests
     Implements IDisposable
@@ -50,7 +50,7 @@ Public Class ProgramTests
     End Function
 
     <Fact>
-    Public Sub P1_StartOpensTheMainFormWithTheRegisteredSettings()
+    Public Sub StartOpensTheMainFormWithTheRegisteredSettings()
         Dim objApplication As Object = Activator.CreateInstance(GetType(frmCarelessMessenger).Assembly.GetType("ZenvaVex.My.MyApplication"), True)
         Dim typBase As Type = GetType(ApplicationServices.WindowsFormsApplicationBase)
         typBase.GetMethod("OnCreateMainForm", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(objApplication, Nothing)
@@ -73,7 +73,7 @@ Public Class ProgramTests
     End Sub
 
     <Fact>
-    Public Sub P2_ArmAtAClockTimeShowsItAndMinimises()
+    Public Sub ArmAtAClockTimeShowsItAndMinimises()
         m_objRegistry.gfnc_blnSetRegistry(Title, "Time", "True")
         m_frm = OpenMessenger()
         Dim lstBoxes As List(Of String) = Arm("")
@@ -87,7 +87,7 @@ Public Class ProgramTests
     End Sub
 
     <Fact>
-    Public Sub P2_ClockTimeEqualOrEarlierThanNowIsTomorrowLaterIsToday()
+    Public Sub ClockTimeEqualOrEarlierThanNowIsTomorrowLaterIsToday()
         m_objRegistry.gfnc_blnSetRegistry(Title, "Time", "True")
         m_frm = OpenMessenger()
         Dim datMinute As Date = Today.AddHours(Now.Hour).AddMinutes(Now.Minute)
@@ -104,7 +104,7 @@ Public Class ProgramTests
     End Function
 
     <Fact>
-    Public Sub P3_ArmAfterADelayAddsThePickersHoursAndMinutes()
+    Public Sub ArmAfterADelayAddsThePickersHoursAndMinutes()
         m_frm = OpenMessenger()
         Picker.Value = #1:30:00 AM#
         Dim datBefore As Date = Now
@@ -116,7 +116,7 @@ Public Class ProgramTests
     End Sub
 
     <Fact>
-    Public Sub P4_MessageModeWithZeroSecondsShowsAPlainBoxAndStaysOpen()
+    Public Sub MessageModeWithZeroSecondsShowsAPlainBoxAndStaysOpen()
         m_objRegistry.gfnc_blnSetRegistry(Title, "Message", "True")
         m_objRegistry.gfnc_blnSetRegistry(Title, "WaitSecond", "0")
         m_frm = OpenMessenger()
@@ -128,14 +128,14 @@ Public Class ProgramTests
     End Sub
 
     <Fact>
-    Public Sub P6_FileQuitClosesTheProgram()
+    Public Sub FileQuitClosesTheProgram()
         m_frm = OpenMessenger()
         Menu(m_frm, "終了QToolStripMenuItem").PerformClick()
         Assert.True(m_frm.IsDisposed)
     End Sub
 
     <Fact>
-    Public Sub P7_TitleIsRegisteredAndShownABlankOneIsRefused()
+    Public Sub TitleIsRegisteredAndShownABlankOneIsRefused()
         m_frm = OpenMessenger()
         Answer(Sub() Menu(m_frm, "プログラムタイトルTToolStripMenuItem").PerformClick(), "買い物")
         Assert.Equal("買い物", Setting("Title"))
@@ -147,7 +147,7 @@ Public Class ProgramTests
     End Sub
 
     <Fact>
-    Public Sub P8_StartConditionIsRegisteredAndTheRadiosAndPickerFollow()
+    Public Sub StartConditionIsRegisteredAndTheRadiosAndPickerFollow()
         m_frm = OpenMessenger()
         Menu(m_frm, "指定時刻TToolStripMenuItem").PerformClick()
         Assert.Equal("True", Setting("Time"))
@@ -161,7 +161,7 @@ Public Class ProgramTests
     End Sub
 
     <Fact>
-    Public Sub P9_NotificationIsRegisteredAndTheRadiosFollow()
+    Public Sub NotificationIsRegisteredAndTheRadiosFollow()
         m_frm = OpenMessenger()
         Menu(m_frm, "メッセージMToolStripMenuItem1").PerformClick()
         Assert.Equal("True", Setting("Message"))
@@ -173,7 +173,7 @@ Public Class ProgramTests
     End Sub
 
     <Fact>
-    Public Sub P10_SecondsAreRegisteredANonNumericEntryGivesTheErrorBoxAnd60()
+    Public Sub SecondsAreRegisteredANonNumericEntryGivesTheErrorBoxAnd60()
         m_frm = OpenMessenger()
         Dim itmSeconds As ToolStripMenuItem = Menu(m_frm, "メッセージ表示秒数SToolStripMenuItem1")
         Answer(Sub() itmSeconds.PerformClick(), "5")
@@ -185,14 +185,14 @@ Public Class ProgramTests
     End Sub
 
     <Fact>
-    Public Sub P12_ReceiverAddressIsRegistered()
+    Public Sub ReceiverAddressIsRegistered()
         m_frm = OpenMessenger()
         Answer(Sub() Menu(m_frm, "送信先メールアドレスRToolStripMenuItem").PerformClick(), "you@example.com")
         Assert.Equal("you@example.com", Setting("ReceiveMailAddress"))
     End Sub
 
     <Fact>
-    Public Sub P13_ClockRadioPutsNowOnThePickerDelayRadioPutsZero()
+    Public Sub ClockRadioPutsNowOnThePickerDelayRadioPutsZero()
         m_frm = OpenMessenger()
         Radio(1).Checked = True
         Assert.Equal(Format(Now, "HH:mm"), Format(Picker.Value, "HH:mm"))

@@ -15,7 +15,7 @@ Public Class RegistryTests
     End Sub
 
     <Fact>
-    Public Sub R1_ValuesWrittenReadBackMissingOnesAreNothingOrZero()
+    Public Sub ValuesWrittenReadBackMissingOnesAreNothingOrZero()
         Assert.True(m_objRegistry.gfnc_blnSetRegistry(KEY, "String", "文字"))
         Assert.True(m_objRegistry.gfnc_blnSetRegistry(KEY, "Strings", {"a", "b"}))
         Assert.True(m_objRegistry.gfnc_blnSetRegistry(KEY, "Integer", 42))
@@ -37,7 +37,7 @@ Public Class RegistryTests
     End Sub
 
     <Fact>
-    Public Sub R1_AValueOfAnotherKindReadsAsNothingOrZeroNumericTextAsItsNumber()
+    Public Sub AValueOfAnotherKindReadsAsNothingOrZeroNumericTextAsItsNumber()
         m_objRegistry.gfnc_blnSetRegistry(KEY, "Integer", 42)
         m_objRegistry.gfnc_blnSetRegistry(KEY, "Number", "17")
         m_objRegistry.gfnc_blnSetRegistry(KEY, "Text", "abc")
@@ -49,7 +49,7 @@ Public Class RegistryTests
     End Sub
 
     <Fact>
-    Public Sub R2_ChildKeysAreListed()
+    Public Sub ChildKeysAreListed()
         Registry.CurrentUser.CreateSubKey(KEY & "\one\grandchild").Close()
         Registry.CurrentUser.CreateSubKey(KEY & "\two").Close()
         Assert.Equal({"one", "two"}, m_objRegistry.gfnc_strRegistryKeys(KEY).OrderBy(Function(s) s))
@@ -58,7 +58,7 @@ Public Class RegistryTests
     End Sub
 
     <Fact>
-    Public Sub R3_ValuesAndKeysAreDeletedAFailureReturnsFalse()
+    Public Sub ValuesAndKeysAreDeletedAFailureReturnsFalse()
         m_objRegistry.gfnc_blnSetRegistry(KEY & "\Child", "Value", "x")
         Assert.True(m_objRegistry.gfnc_blnDelRegistryValue(KEY & "\Child", "Value"))
         Assert.Null(m_objRegistry.gfnc_strRegistry(KEY & "\Child", "Value"))
@@ -76,7 +76,7 @@ Public Class RegistryTests
     End Sub
 
     <Fact>
-    Public Sub R3_AFailureShowsABoxOnlyWhenAsked()
+    Public Sub AFailureShowsABoxOnlyWhenAsked()
         Assert.Empty(Answer(Sub() m_objRegistry.gfnc_blnDelRegistrySubKeyAll(KEY & "\Missing")))
         Dim lstBoxes As List(Of String) = Answer(Sub() Assert.False(m_objRegistry.gfnc_blnDelRegistrySubKeyAll(KEY & "\Missing", True)), DialogResult.OK)
         Assert.Single(lstBoxes)
