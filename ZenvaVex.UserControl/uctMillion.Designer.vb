@@ -23,23 +23,23 @@ Partial Class uctMillion
     'メモ: 以下のプロシージャは Windows フォーム デザイナで必要です
     'Windows フォーム デザイナを使用して変更できます. 
     'コード エディタを使って変更しないでください.
-    Friend WithEvents unlNumeric1 As zenvavex.Usercontrol.uctNumericL
-    Friend WithEvents unlNumeric2 As zenvavex.Usercontrol.uctNumericL
-    Friend WithEvents unlNumeric3 As zenvavex.Usercontrol.uctNumericL
-    Friend WithEvents unlNumeric4 As zenvavex.Usercontrol.uctNumericL
-    Friend WithEvents unlNumeric5 As zenvavex.Usercontrol.uctNumericL
-    Friend WithEvents unlNumeric6 As zenvavex.Usercontrol.uctNumericL
-    Friend WithEvents unlNumeric7 As zenvavex.Usercontrol.uctNumericL
+    Friend WithEvents unlNumeric1 As ZenvaVex.UserControl.uctNumericL
+    Friend WithEvents unlNumeric2 As ZenvaVex.UserControl.uctNumericL
+    Friend WithEvents unlNumeric3 As ZenvaVex.UserControl.uctNumericL
+    Friend WithEvents unlNumeric4 As ZenvaVex.UserControl.uctNumericL
+    Friend WithEvents unlNumeric5 As ZenvaVex.UserControl.uctNumericL
+    Friend WithEvents unlNumeric6 As ZenvaVex.UserControl.uctNumericL
+    Friend WithEvents unlNumeric7 As ZenvaVex.UserControl.uctNumericL
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents Label3 As System.Windows.Forms.Label
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
-        Me.unlNumeric1 = New zenvavex.Usercontrol.uctNumericL
-        Me.unlNumeric2 = New zenvavex.Usercontrol.uctNumericL
-        Me.unlNumeric3 = New zenvavex.Usercontrol.uctNumericL
-        Me.unlNumeric4 = New zenvavex.Usercontrol.uctNumericL
-        Me.unlNumeric5 = New zenvavex.Usercontrol.uctNumericL
-        Me.unlNumeric6 = New zenvavex.Usercontrol.uctNumericL
-        Me.unlNumeric7 = New zenvavex.Usercontrol.uctNumericL
+        Me.unlNumeric1 = New ZenvaVex.UserControl.uctNumericL
+        Me.unlNumeric2 = New ZenvaVex.UserControl.uctNumericL
+        Me.unlNumeric3 = New ZenvaVex.UserControl.uctNumericL
+        Me.unlNumeric4 = New ZenvaVex.UserControl.uctNumericL
+        Me.unlNumeric5 = New ZenvaVex.UserControl.uctNumericL
+        Me.unlNumeric6 = New ZenvaVex.UserControl.uctNumericL
+        Me.unlNumeric7 = New ZenvaVex.UserControl.uctNumericL
         Me.Label2 = New System.Windows.Forms.Label
         Me.Label3 = New System.Windows.Forms.Label
         Me.SuspendLayout()
