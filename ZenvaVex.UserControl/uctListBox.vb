@@ -209,16 +209,16 @@ Public Class uctListBox
         '列を定義
 
         'データカラム名の定義
-        Dim objDataColum As DataColumn
+        Dim objDataColumn As DataColumn
         'データ行の定義
         Dim objDataRow As DataRow = Nothing
         'データの値
         Dim strWork As String = ""
 
         ' "Col0"列を定義する
-        objDataColum = New DataColumn("Col0", GetType(System.String))
+        objDataColumn = New DataColumn("Col0", GetType(System.String))
         ' DataTableオブジェクトに追加する
-        objDataTable.Columns.Add(objDataColum)
+        objDataTable.Columns.Add(objDataColumn)
 
         '見出し行を作成
         objDataRow = objDataTable.NewRow()

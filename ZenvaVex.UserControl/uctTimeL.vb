@@ -14,22 +14,22 @@ Public Class uctTimeL
     Private Sub msub_setValue(ByVal datValue As DateTime)
         ' Always six zero-padded 24-hour digits, so 13:05:09 gives "130509"; tens digits go to the
         ' smaller displays.
-        Dim strDateTim As String = Format(datValue, "HHmmss")
+        Dim strDateTime As String = Format(datValue, "HHmmss")
 
-        unsHour2.NumericValue = CInt(Mid(strDateTim, 1, 1))
-        unlHour1.NumericValue = CInt(Mid(strDateTim, 2, 1))
-        unsMinute2.NumericValue = CInt(Mid(strDateTim, 3, 1))
-        unlMinute1.NumericValue = CInt(Mid(strDateTim, 4, 1))
-        unsSecond2.NumericValue = CInt(Mid(strDateTim, 5, 1))
-        unlSecond1.NumericValue = CInt(Mid(strDateTim, 6, 1))
+        unsHour2.NumericValue = CInt(Mid(strDateTime, 1, 1))
+        unlHour1.NumericValue = CInt(Mid(strDateTime, 2, 1))
+        unsMinute2.NumericValue = CInt(Mid(strDateTime, 3, 1))
+        unlMinute1.NumericValue = CInt(Mid(strDateTime, 4, 1))
+        unsSecond2.NumericValue = CInt(Mid(strDateTime, 5, 1))
+        unlSecond1.NumericValue = CInt(Mid(strDateTime, 6, 1))
     End Sub
 
     Private Function mfnc_datValue() As DateTime
-        Dim strDateTim As String
+        Dim strDateTime As String
         Try
-            strDateTim = unsHour2.NumericValue & unlHour1.NumericValue & ":" & unsMinute2.NumericValue & unlMinute1.NumericValue & ":" & unsSecond2.NumericValue & unlSecond1.NumericValue & "." & 1
+            strDateTime = unsHour2.NumericValue & unlHour1.NumericValue & ":" & unsMinute2.NumericValue & unlMinute1.NumericValue & ":" & unsSecond2.NumericValue & unlSecond1.NumericValue & "." & 1
             ' Digits that form no valid time return Nothing, the DateTime default.
-            mfnc_datValue = TimeValue(strDateTim)
+            mfnc_datValue = TimeValue(strDateTime)
         Catch ex As Exception
             mfnc_datValue = Nothing
             Exit Function

@@ -11,20 +11,20 @@ Public Class uctTimeS
 
     Private Sub msub_setValue(ByVal datValue As DateTime)
         ' Four digits, so 07:45 gives "0745"; seconds are not shown and read back as 00.
-        Dim strDateTim As String = Format(datValue, "HHmm")
+        Dim strDateTime As String = Format(datValue, "HHmm")
 
-        unsHour2.NumericValue = CInt(Mid(strDateTim, 1, 1))
-        unlHour1.NumericValue = CInt(Mid(strDateTim, 2, 1))
-        unsMinute2.NumericValue = CInt(Mid(strDateTim, 3, 1))
-        unlMinute1.NumericValue = CInt(Mid(strDateTim, 4, 1))
+        unsHour2.NumericValue = CInt(Mid(strDateTime, 1, 1))
+        unlHour1.NumericValue = CInt(Mid(strDateTime, 2, 1))
+        unsMinute2.NumericValue = CInt(Mid(strDateTime, 3, 1))
+        unlMinute1.NumericValue = CInt(Mid(strDateTime, 4, 1))
     End Sub
 
     Private Function mfnc_datValue() As DateTime
-        Dim strDateTim As String
+        Dim strDateTime As String
         Try
-            strDateTim = unsHour2.NumericValue & unlHour1.NumericValue & ":" & unsMinute2.NumericValue & unlMinute1.NumericValue & ":00" & "." & 1
+            strDateTime = unsHour2.NumericValue & unlHour1.NumericValue & ":" & unsMinute2.NumericValue & unlMinute1.NumericValue & ":00" & "." & 1
             ' Digits that form no valid time return Nothing, the DateTime default.
-            mfnc_datValue = TimeValue(strDateTim)
+            mfnc_datValue = TimeValue(strDateTime)
         Catch ex As Exception
             mfnc_datValue = Nothing
             Exit Function
